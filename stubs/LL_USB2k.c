@@ -56,9 +56,9 @@ static int isSignedOn(short id)
 static void makePoints(void)
 {
     long due = (long)((now() - scanStart) * scanRate);
+    int calibrating = (scanType == 3 || scanType == 6);
     for (; pointsMade < due; pointsMade++) {
         int pos = pointsMade % pointsPerScan;
-        int calibrating = (scanType == 3 || scanType == 6);
         double volts = OFFSET_VOLTS;
         if (scanType == 1 || scanType == 4)
             volts += mainChan * 0.5;
