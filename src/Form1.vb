@@ -286,7 +286,7 @@ Public Class Form1
                     bWaitCount = 0
                 ElseIf ((ScanObj.SO_iPointsInBuffer >= lScanPoints) AndAlso (ScanObj.SO_iPointsInBuffer >= 4 * lScanPoints)) Then
                     'this sets data acumulated to a multiple of ScanObj.SO_iPointsInBuffer
-                    iNumPointsToRead = CType(ScanObj.SO_iPointsInBuffer / lScanPoints, Int32) * lScanPoints
+                    iNumPointsToRead = CType(ScanObj.SO_iPointsInBuffer \ lScanPoints, Int32) * lScanPoints
                     ReDim lRawCountArray(iNumPointsToRead)  'array to hold scan data
                     ReDim bDiginBuff(iNumPointsToRead)  'array to hold digin data
                     ' Element 0 is passed ByRef, so the DLL writes through a pointer into each

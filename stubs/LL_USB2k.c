@@ -126,7 +126,7 @@ unsigned char DLL_StartScan_DIO(short usDeviceID, SCAN_OBJECT *so, unsigned char
     return 1;
 }
 
-/* Moves the oldest numPointsToRead points out, waiting for the device to make those not yet made. */
+/* Moves the oldest points out, at most numPointsToRead; elements past the points held are left as they were. */
 unsigned char DLL_ReadScanDataWithDigin(short usDevID, int *iDynaVoltageBuff, unsigned char *bDynaDiginBuff,
                                         unsigned char *bCurScanChan, short numPointsToRead, SCAN_OBJECT *so)
 {
@@ -134,17 +134,10 @@ unsigned char DLL_ReadScanDataWithDigin(short usDevID, int *iDynaVoltageBuff, un
     if (!isSignedOn(usDevID) || !scanning)
         return 0;
     makePoints();
-    while (read < numPointsToRead) {
-        for (; pointsInBuffer > 0 && read < numPointsToRead; read++, pointsInBuffer--) {
-            long oldest = pointsMade - pointsInBuffer;
-            iDynaVoltageBuff[read] = countBuff[oldest % BUFFER_SIZE];
-            bDynaDiginBuff[read] = diginBuff[oldest % BUFFER_SIZE];
-        }
-        if (read < numPointsToRead) {
-            struct timespec wait = {0, (long)(1e9 / scanRate)};
-            nanosleep(&wait, NULL);
-            makePoints();
-        }
+    for (; pointsInBuffer > 0 && read < numPointsToRead; read++, pointsInBuffer--) {
+        long oldest = pointsMade - pointsInBuffer;
+        iDynaVoltageBuff[read] = countBuff[oldest % BUFFER_SIZE];
+        bDynaDiginBuff[read] = diginBuff[oldest % BUFFER_SIZE];
     }
     if (numPointsToRead > 0)
         *bCurScanChan = (pointsMade - pointsInBuffer) % pointsPerScan;

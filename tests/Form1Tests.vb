@@ -145,6 +145,14 @@ Public Class Form1Tests
         Assert.Equal({".010000", ".510000", "1.010000"}, plain)
         Assert.Equal({".000000", ".500000", "1.000000"}, calibrated.Take(3))
         Assert.Equal(".010000", calibrated(7))
+        ' With 6 channels at 50 Hz the second read finds 40 points, 6 2/3 scans: only 6 whole ones are read.
+        Find(Of CheckBox)("chkCalScan").CheckState = CheckState.Unchecked
+        Find(Of ComboBox)("comboScanChans").SelectedIndex = 5
+        Find(Of ComboBox)("comboRate").SelectedIndex = 0
+        Dim six() As String = Nothing
+        Dim readSix As Action = Sub() six = Rows("txtVolts", 6)
+        Scan(readSix, readSix, readSix, readSix)
+        Assert.Equal({".010000", ".510000", "1.010000", "1.510000", "2.010000", "2.510000"}, six)
     End Sub
 
     <Fact>
