@@ -31,6 +31,12 @@ Public Class Form1Tests
         Return Find(Of Control)(name).Enabled
     End Function
 
+    Private Sub AssertEnabled(ByVal expected As Boolean, ByVal ParamArray names() As String)
+        For Each name In names
+            Assert.True(Enabled(name) = expected, name)
+        Next
+    End Sub
+
     Private Sub Click(ByVal name As String)
         Find(Of Button)(name).PerformClick()
     End Sub
@@ -69,9 +75,7 @@ Public Class Form1Tests
     Public Sub StartOpensWindowWithScanControlsDisabled()
         Assert.Equal("Model 30x   old DLL usage example    ( 12-8-08 )", form.Text)
         Assert.StartsWith("Replace the ID in the box with your device ID", Text("Msgs"))
-        For Each name In {"btnScan", "btnScanStop", "btnPause", "comboScanChans", "chkCalScan", "comboMainChan"}
-            Assert.False(Enabled(name), name)
-        Next
+        AssertEnabled(False, "btnScan", "btnScanStop", "btnPause", "comboScanChans", "chkCalScan", "comboMainChan")
         Assert.True(Enabled("btnConnect"))
     End Sub
 
@@ -80,9 +84,7 @@ Public Class Form1Tests
         SignOn("6129")
         Assert.Contains("SP_Signon success", Text("Msgs"))
         Assert.Contains("Successful initialization", Text("Msgs"))
-        For Each name In {"btnScan", "comboScanChans", "chkCalScan", "comboMainChan"}
-            Assert.True(Enabled(name), name)
-        Next
+        AssertEnabled(True, "btnScan", "comboScanChans", "chkCalScan", "comboMainChan")
     End Sub
 
     <Fact>
@@ -181,9 +183,7 @@ Public Class Form1Tests
         SignOn("6129")
         Scan()
         Assert.StartsWith("scan stopped", Text("Msgs"))
-        For Each name In {"btnScan", "btnConnect", "btnExit"}
-            Assert.True(Enabled(name), name)
-        Next
+        AssertEnabled(True, "btnScan", "btnConnect", "btnExit")
         Assert.False(Enabled("btnScanStop"))
     End Sub
 
