@@ -401,7 +401,7 @@ Public Class Form1
     ''' Sends the channel to the device on every selection. The box stays disabled until sign-on
     ''' succeeds.
     ''' </summary>
-    Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles comboMainChan.SelectedIndexChanged
+    Private Sub comboMainChan_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles comboMainChan.SelectedIndexChanged
         Dim bVal As Byte
         Dim bRetVal As Byte
 
