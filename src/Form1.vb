@@ -286,7 +286,7 @@ Public Class Form1
                     bWaitCount = 0
                 ElseIf ((ScanObj.SO_iPointsInBuffer >= lScanPoints) AndAlso (ScanObj.SO_iPointsInBuffer >= 4 * lScanPoints)) Then
                     'this sets data acumulated to a multiple of ScanObj.SO_iPointsInBuffer
-                    iNumPointsToRead = CType(ScanObj.SO_iPointsInBuffer \ lScanPoints, Int32) * lScanPoints
+                    iNumPointsToRead = (ScanObj.SO_iPointsInBuffer \ lScanPoints) * lScanPoints
                     ReDim lRawCountArray(iNumPointsToRead)  'array to hold scan data
                     ReDim bDiginBuff(iNumPointsToRead)  'array to hold digin data
                     ' Element 0 is passed ByRef, so the DLL writes through a pointer into each
@@ -323,8 +323,8 @@ Public Class Form1
                                 ' calibration point needs more than one channel. Every point
                                 ' therefore lands in box 0, and the last point of the block is
                                 ' what stays shown.
-                                scanChanVolts((i) Mod bScanChan).Text = Format(dblVoltage, "#####.000000")
-                                scanChanDig((i) Mod bScanChan).Text = bDiginBuff((i))
+                                scanChanVolts(i Mod bScanChan).Text = Format(dblVoltage, "#####.000000")
+                                scanChanDig(i Mod bScanChan).Text = bDiginBuff(i)
                             Else
                                 ' From the third scan on, the loop sleeps once per scan for 20000
                                 ' / rate ms to slow the display. That is 200 ms at 100 Hz, or 33
