@@ -175,7 +175,6 @@ Public Class Form1
         Dim bScanStart As Byte
         Dim bScanArg As Byte
         Dim ScanObj As SCAN_OBJECT
-        Dim dblVolts As Double  'common voltage for noppm
         Dim ChanCnt As Int32
         Dim dblPrevChan As Double
         Dim dblVoltage As Double
@@ -309,7 +308,6 @@ Public Class Form1
                                 dblPrevChan = (lRawCountArray(ChanCnt) - &H800000) * 5.9604645E-07
                                 scanChanVolts(7).Text = Format(dblPrevChan, "#####.000000")
                             End If
-                            dblVolts = 0F  'insure that its common voltage
                             ' Counts are centred on &H800000, and 5.9604645E-07 is 5 / 2^23. So
                             ' &H800000 gives 0 V, &H900000 gives 0.625 V and &H700000 gives -0.625
                             ' V.
